@@ -151,8 +151,10 @@ Module Module1
                     s(j) = 0
                     For i = 1 To p
                         ' Derivative of the objective with respect to X(j) once X(m) is tied to
-                        ' the other weights.
-                        s(j) += Y(i) * (b(i, j) - b(i, m)) / Px(i)
+                        ' the other weights; rows the objective leaves out are left out here too.
+                        If Px(i) > 0 Then
+                            s(j) += Y(i) * (b(i, j) - b(i, m)) / Px(i)
+                        End If
                     Next i
                 Next j
                 'Magnitude 'r'
