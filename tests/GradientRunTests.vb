@@ -3,6 +3,7 @@
 ''' </summary>
 Public Class GradientRunTests
     Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly Data As String = Path.Combine(Folder, "data.csv")
     Private ReadOnly Report As String = Path.Combine(Folder, "report.txt")
 
     ' Two components paying (2, 0.4) and (1, 1) on two rows with Y = 0.5: the optimum is 1/3 and 2/3,
@@ -12,9 +13,9 @@ Public Class GradientRunTests
     Private Function Calculate(csv As String, p As Integer, m As Integer, Optional header As Boolean = False,
                                Optional keepNegative As Boolean = False, Optional writeReport As Boolean = False) As List(Of String)
         CultureInfo.CurrentCulture = CultureInfo.InvariantCulture
-        File.WriteAllText(Path.Combine(Folder, "data.csv"), csv)
+        File.WriteAllText(Data, csv)
         Dim form = Global.WbMax.My.MyProject.Forms.Form1
-        form.BDInput.Text = Path.Combine(Folder, "data.csv")
+        form.BDInput.Text = Data
         form.BDOutput.Text = Report
         form.TextBox1.Text = "0.001"
         form.TextBox2.Text = p
@@ -96,7 +97,6 @@ Public Class GradientRunTests
     <Fact>
     Public Sub MalformedLineIsSkipped()
         Dim shown = Calculate("0.3,0.7" & vbLf & Rows & "1,""2,0.5" & vbLf, 3, 2)
-        Console.WriteLine(String.Join("|||", shown))
         Assert.Equal(2, shown.Count)
         Assert.Contains("is not valid and will be skipped.", shown(0))
         Assert.StartsWith("Hemos terminado. The Max Wb: 3.2269%", shown(1))
