@@ -204,9 +204,9 @@ Module Module1
                 Next j
                 r1 = r1 ^ 0.5
 
-                ' Leaving the radius Rad ends the pass as if a weight had gone negative.
+                ' Leaving the radius Rad ends the pass; the check below drops a negative weight or
+                ' ends the run.
                 If r1 > Rad Then
-                    Reduce = True
                     Exit Do
                 End If
 

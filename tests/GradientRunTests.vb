@@ -11,7 +11,8 @@ Public Class GradientRunTests
     Private Const Rows As String = "2,1,0.5" & vbLf & "0.4,1,0.5" & vbLf
 
     Private Function Calculate(csv As String, p As Integer, m As Integer, Optional header As Boolean = False,
-                               Optional keepNegative As Boolean = False, Optional writeReport As Boolean = False) As List(Of String)
+                               Optional keepNegative As Boolean = False, Optional writeReport As Boolean = False,
+                               Optional radius As String = "1") As List(Of String)
         CultureInfo.CurrentCulture = CultureInfo.InvariantCulture
         File.WriteAllText(Data, csv)
         Dim form = Global.WbMax.My.MyProject.Forms.Form1
@@ -20,7 +21,7 @@ Public Class GradientRunTests
         form.TextBox1.Text = "0.001"
         form.TextBox2.Text = p
         form.TextBox3.Text = m
-        form.TextBox4.Text = "1"
+        form.TextBox4.Text = radius
         form.CheckBox1.Checked = header
         form.CheckBox2.Checked = keepNegative
         form.CheckBox3.Checked = writeReport
@@ -92,6 +93,17 @@ Public Class GradientRunTests
         Dim kept = Weights(Assert.Single(Calculate(csv, 2, 3, keepNegative:=True)))
         Assert.True(kept(0) < 0)
         Assert.Equal(100, kept.Sum(), 6)
+    End Sub
+
+    ' From 0.5 down by h the first weight reaches 0.404, where the weights are 0.72002 from the origin:
+    ' the run ends with a half step from 0.405, no weight having gone negative.
+    <Fact>
+    Public Sub LeavingTheRadiusEndsTheRun()
+        Dim text = Assert.Single(Calculate("0.5,0.5" & vbLf & Rows, 2, 2, radius:="0.72"))
+        Dim w = Weights(text)
+        Assert.Equal(40.45, w(0), 6)
+        Assert.Equal(59.55, w(1), 6)
+        Assert.EndsWith("El Numero de iteraciones: 96", text)
     End Sub
 
     <Fact>
