@@ -12,9 +12,7 @@ Public Module GlobalVariables
     Public VNeg As Double
     Public m As Integer
     Public p As Integer
-    Public No As Integer
     Public Mo As Integer
     Public nL As Double
     Public M0 As Double
-    Public Dat As DateTime
 End Module

@@ -11,7 +11,6 @@ Module Module1
         Dim X(m) As Double
         Dim Xv(m) As Double
         Dim x0(m) As Double
-        Dim Fx(m) As Double
         Dim Grad(m) As Double
         Dim Hess(m, m) As Double
         Dim e(m) As Double
@@ -326,10 +325,6 @@ Module Module1
             Ans = Ans + vbLf + IIf(Form1.CheckBox1.Checked, et(iD) & ":", "") & FormatPercent(e(iD), 4)
         Next iD
         Ans += vbLf & "El Numero de iteraciones: " & n
-        For iL As Double = 1 To nL
-            For j = 1 To Form1.TextBox3.Text
-            Next j
-        Next iL
         If Form1.CheckBox3.Checked Then
             R_str = ""
             ' Writes the report, then the data matrix as read, one row per line with a trailing
