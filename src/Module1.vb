@@ -11,11 +11,10 @@ Module Module1
         Dim X(m) As Double
         Dim Xv(m) As Double
         Dim x0(m) As Double
-        Dim Grad(m) As Double
         Dim Hess(m, m) As Double
         Dim e(m) As Double
         Dim Px(p) As Double
-        Dim s(m - 1) As Object
+        Dim Grad(m - 1) As Double
         Dim i As Integer
         Dim j As Integer
         Dim R_str As String
@@ -147,26 +146,26 @@ Module Module1
 
                 'Gradient vector estimated
                 For j = 1 To m - 1
-                    s(j) = 0
+                    Grad(j) = 0
                     For i = 1 To p
                         ' Derivative of the objective with respect to X(j) once X(m) is tied to
                         ' the other weights; rows the objective leaves out are left out here too.
                         If Px(i) > 0 Then
-                            s(j) += Y(i) * (b(i, j) - b(i, m)) / Px(i)
+                            Grad(j) += Y(i) * (b(i, j) - b(i, m)) / Px(i)
                         End If
                     Next i
                 Next j
                 'Magnitude 'r'
                 r = 0
                 For j = 1 To m - 1
-                    r += s(j) ^ 2
+                    r += Grad(j) ^ 2
                 Next j
                 r = r ^ 0.5
 
                 For i = 1 To m - 1
-                    ' The step has length h whatever the gradient size: s = (3, 4), r = 5, h = 0.1
+                    ' The step has length h whatever the gradient size: Grad = (3, 4), r = 5, h = 0.1
                     ' moves by (0.06, 0.08).
-                    Xv(i) = X(i) + (h * s(i) / r)
+                    Xv(i) = X(i) + (h * Grad(i) / r)
                 Next i
                 'New value (iteration value)
                 Xv(m) = 0
@@ -258,7 +257,7 @@ Module Module1
         For j = 1 To m - 1
             ' The last step did not raise the objective, so a half step from the previous point is
             ' taken along the same direction.
-            Xv(j) = x0(j) + (h / 2 * s(j) / r)
+            Xv(j) = x0(j) + (h / 2 * Grad(j) / r)
         Next j
         'New value (iteration value)
         Xv(m) = 0
