@@ -11,7 +11,7 @@ Module Module1
         Dim X(m) As Double
         Dim Xv(m) As Double
         Dim x0(m) As Double
-        Dim Hess(m, m) As Double
+        Dim Dropped(m, m) As Double
         Dim e(m) As Double
         Dim Px(p) As Double
         Dim Grad(m - 1) As Double
@@ -104,7 +104,7 @@ Module Module1
 
         h = Form1.TextBox1.Text
         n = 0
-        ' n counts steps over all passes; nL numbers the pass and picks the Hess column.
+        ' n counts steps over all passes; nL numbers the pass and picks the Dropped column.
         nL = 1
 
         Do
@@ -230,16 +230,16 @@ Module Module1
             Else
                 Mo = 0
                 ' A column only moves left or stays, since Mo never exceeds i, so no unread column
-                ' is overwritten. Hess(i, nL) = 1 marks components this pass drops.
+                ' is overwritten. Dropped(i, nL) = 1 marks components this pass drops.
                 For i = 1 To m 'Set the matrix 0
-                    Hess(i, nL) = 0
+                    Dropped(i, nL) = 0
                     If Xv(i) > 0 Then 'The value is positive
                         Mo += 1 ' COunt the number of variables estimated 
                         For k = 1 To p
                             b(k, Mo) = b(k, i)
                         Next k
                     Else
-                        Hess(i, nL) = 1 'Set the value to negatives variables
+                        Dropped(i, nL) = 1 'Set the value to negatives variables
                     End If
                 Next i
 
@@ -281,20 +281,20 @@ Module Module1
             End If
         Next i
 
-        ' Replays the passes: Hess column iL is indexed in that pass's compacted order, so M0
+        ' Replays the passes: Dropped column iL is indexed in that pass's compacted order, so M0
         ' tracks each survivor's position and e(j) ends positive only for components never
         ' dropped.
         For iL As Double = 1 To nL
             M0 = 0
             For j = 1 To Form1.TextBox3.Text
                 If iL = 1 Then
-                    If Hess(j, iL) = 0 Then 'From this variables will be created the Resultant Vector 
+                    If Dropped(j, iL) = 0 Then 'From this variables will be created the Resultant Vector 
                         e(j) = j
                     End If
                 Else
                     If e(j) > 0 Then
                         M0 += 1
-                        If Not Hess(M0, iL) = 1 Then
+                        If Not Dropped(M0, iL) = 1 Then
                             'The variable is included normally 
                         Else
                             'The variable isn´t considered for the new resultant vector
