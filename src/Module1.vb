@@ -20,7 +20,7 @@ Module Module1
         Dim R_str As String
         Dim Ans As String
         Dim et(m + 1) As String
-        Dim B3(p, m) As Double
+        Dim bAsRead(p, m) As Double
         Dim CurrentField As String
         Dim n1 As Integer
         Dim Count As Integer = 0
@@ -74,7 +74,7 @@ Module Module1
                                 For i = 0 To m
                                     If i < m Then
                                         If n1 = i Then
-                                            B3(c - 1 - Count, n1 + 1) = CurrentField
+                                            bAsRead(c - 1 - Count, n1 + 1) = CurrentField
                                         End If
                                     Else
                                         Y(c - 1 - Count) = CurrentField
@@ -88,17 +88,17 @@ Module Module1
                 Catch ex As MalformedLineException
                     MsgBox("Line " & ex.Message & "is not valid and will be skipped.")
                 End Try
-                ' c advances even for a skipped line, so that row stays all zero in B3 and Y.
+                ' c advances even for a skipped line, so that row stays all zero in bAsRead and Y.
                 c += 1
             End While
 
         End Using
 
-        ' b is compacted when components are dropped, so B3 keeps the data as read for the output
+        ' b is compacted when components are dropped, so bAsRead keeps the data as read for the output
         ' file.
         For i = 1 To p
             For j = 1 To m
-                b(i, j) = B3(i, j)
+                b(i, j) = bAsRead(i, j)
             Next j
         Next i
 
@@ -330,7 +330,7 @@ Module Module1
             ' comma.
             For i = 1 To Form1.TextBox2.Text
                 For j = 1 To Form1.TextBox3.Text
-                    R_str += B3(i, j) & ","
+                    R_str += bAsRead(i, j) & ","
                 Next j
                 R_str += vbLf
             Next i
