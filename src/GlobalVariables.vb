@@ -14,5 +14,5 @@ Public Module GlobalVariables
     Public p As Integer
     Public Mo As Integer
     Public nL As Double
-    Public M0 As Double
+    Public SurvivorIndex As Double
 End Module

@@ -281,11 +281,11 @@ Module Module1
             End If
         Next i
 
-        ' Replays the passes: Dropped column iL is indexed in that pass's compacted order, so M0
-        ' tracks each survivor's position and e(j) ends positive only for components never
-        ' dropped.
+        ' Replays the passes: Dropped column iL is indexed in that pass's compacted order, so
+        ' SurvivorIndex tracks each survivor's position and e(j) ends positive only for components
+        ' never dropped.
         For iL As Double = 1 To nL
-            M0 = 0
+            SurvivorIndex = 0
             For j = 1 To Form1.TextBox3.Text
                 If iL = 1 Then
                     If Dropped(j, iL) = 0 Then 'From this variables will be created the Resultant Vector 
@@ -293,8 +293,8 @@ Module Module1
                     End If
                 Else
                     If e(j) > 0 Then
-                        M0 += 1
-                        If Not Dropped(M0, iL) = 1 Then
+                        SurvivorIndex += 1
+                        If Not Dropped(SurvivorIndex, iL) = 1 Then
                             'The variable is included normally 
                         Else
                             'The variable isn´t considered for the new resultant vector
@@ -305,12 +305,12 @@ Module Module1
             Next j
         Next iL
 
-        M0 = 1
+        SurvivorIndex = 1
         ' Survivors take their final weights in order; dropped components report 0.
         For i = 1 To Form1.TextBox3.Text
             If e(i) > 0 Then
-                e(i) = Xv(M0)
-                M0 += 1
+                e(i) = Xv(SurvivorIndex)
+                SurvivorIndex += 1
             Else
                 e(i) = 0
             End If
