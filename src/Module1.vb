@@ -19,10 +19,10 @@ Module Module1
         Dim j As Integer
         Dim R_str As String
         Dim Ans As String
-        Dim et(m + 1) As String
+        Dim ColumnNames(m + 1) As String
         Dim bAsRead(p, m) As Double
         Dim CurrentField As String
-        Dim n1 As Integer
+        Dim FieldIndex As Integer
         Dim Count As Integer = 0
         Dim Reduce As Boolean
 
@@ -36,35 +36,35 @@ Module Module1
             Count = 0
             ' Row 1 holds column names when Form1.CheckBox1 is ticked, then the start weights;
             ' each later row holds m component values, and its last field becomes Y.
-            Dim c As Integer = 1
+            Dim RowNumber As Integer = 1
             ' Loop through all fields in the file.
             ' If any lines are corrupt, report an error and continue parsing.
             While Not MyReader.EndOfData
                 Try
                     currentRow = MyReader.ReadFields()
-                    n1 = 0
+                    FieldIndex = 0
                     For Each CurrentField In currentRow
-                        If c = 1 Then
+                        If RowNumber = 1 Then
 
                             If Form1.CheckBox1.Checked = True Then
                                 For i = 0 To m
-                                    If n1 = i Then
-                                        et(n1 + 1) = CurrentField
+                                    If FieldIndex = i Then
+                                        ColumnNames(FieldIndex + 1) = CurrentField
                                     End If
                                 Next
                             Else
                                 For i = 0 To m - 1
-                                    If n1 = i Then
-                                        X(n1 + 1) = CurrentField
+                                    If FieldIndex = i Then
+                                        X(FieldIndex + 1) = CurrentField
                                     End If
                                 Next
                             End If
 
                         Else
-                            If Form1.CheckBox1.Checked = True And c = 2 Then
+                            If Form1.CheckBox1.Checked = True And RowNumber = 2 Then
                                 For i = 0 To m - 1
-                                    If n1 = i Then
-                                        X(n1 + 1) = CurrentField
+                                    If FieldIndex = i Then
+                                        X(FieldIndex + 1) = CurrentField
                                     End If
                                 Next
                                 ' Count = 1 shifts later rows up so the first data row still lands
@@ -73,29 +73,30 @@ Module Module1
                             Else
                                 For i = 0 To m
                                     If i < m Then
-                                        If n1 = i Then
-                                            bAsRead(c - 1 - Count, n1 + 1) = CurrentField
+                                        If FieldIndex = i Then
+                                            bAsRead(RowNumber - 1 - Count, FieldIndex + 1) = CurrentField
                                         End If
                                     Else
-                                        Y(c - 1 - Count) = CurrentField
+                                        Y(RowNumber - 1 - Count) = CurrentField
                                     End If
                                 Next
                             End If
                         End If
 
-                        n1 += 1
+                        FieldIndex += 1
                     Next
                 Catch ex As MalformedLineException
                     MsgBox("Line " & ex.Message & "is not valid and will be skipped.")
                 End Try
-                ' c advances even for a skipped line, so that row stays all zero in bAsRead and Y.
-                c += 1
+                ' RowNumber advances even for a skipped line, so that row stays all zero in bAsRead
+                ' and Y.
+                RowNumber += 1
             End While
 
         End Using
 
-        ' b is compacted when components are dropped, so bAsRead keeps the data as read for the output
-        ' file.
+        ' b is compacted when components are dropped, so bAsRead keeps the data as read for the
+        ' output file.
         For i = 1 To p
             For j = 1 To m
                 b(i, j) = bAsRead(i, j)
@@ -321,7 +322,7 @@ Module Module1
         Ans += "The Resultant Vector b*_i: "
         For iD As Double = 1 To Form1.TextBox3.Text
             ' The column name prefixes each weight only when the file had a header row.
-            Ans = Ans + vbLf + IIf(Form1.CheckBox1.Checked, et(iD) & ":", "") & FormatPercent(e(iD), 4)
+            Ans = Ans + vbLf + IIf(Form1.CheckBox1.Checked, ColumnNames(iD) & ":", "") & FormatPercent(e(iD), 4)
         Next iD
         Ans += vbLf & "El Numero de iteraciones: " & n
         If Form1.CheckBox3.Checked Then
