@@ -164,8 +164,8 @@ Module Module1
                 r = r ^ 0.5
 
                 For i = 1 To m - 1
-                    ' The step has length h whatever the gradient size: Grad = (3, 4), r = 5, h = 0.1
-                    ' moves by (0.06, 0.08).
+                    ' The step has length h whatever the gradient size: Grad = (3, 4), r = 5,
+                    ' h = 0.1 moves by (0.06, 0.08).
                     Xv(i) = X(i) + (h * Grad(i) / r)
                 Next i
                 'New value (iteration value)
